@@ -199,9 +199,11 @@ Public Class JK_Form_StatusTree
             pom_tab.Columns.Add("StatusTree_Godzina", GetType(DateTime))
             pom_tab.Columns.Add("StatusTree_Komunikat", GetType(String))
             pom_tab.Columns.Add("StatusTree_Status", GetType(Integer))
+            pom_tab.Columns.Add("StatusTree_Ikona", GetType(String))
             For Each pom_row In pom_StatusTree_tab_NO_SQL.Select(pom_where)
                 pom_tab.ImportRow(pom_row)
             Next
+            pom_StatusTree_tab_SQL = pom_tab
         End If
         Application.DoEvents()
     End Sub
@@ -310,7 +312,6 @@ Public Class JK_Form_StatusTree
                           "StatusTree_ID", "StatusTree_ID", False, 0)
             oo()
         Else
-            MsgBox("Form_StatusTree_Dodaj_Opis_wew (no SQL)")
             ' Without a database the row is built by hand with the local clock, and its ID is the
             ' row count plus one, so the first entry after Load gets 1, the next 2, and so on.
             pom_row = pom_StatusTree_tab_NO_SQL.NewRow()
@@ -438,8 +439,6 @@ Public Class JK_Form_StatusTree
 
 
     Private Sub Button_Zamknij_EnabledChanged(sender As System.Object, e As System.EventArgs) Handles Button_Zamknij.EnabledChanged
-        MsgBox("Button_Zamknij_EnabledChanged")
-
         ' When the close button becomes enabled, the mail button is shown and the tree's
         ' visibility is set again from the window state.
         If Button_Zamknij.Enabled Then

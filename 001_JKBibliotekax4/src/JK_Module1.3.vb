@@ -33,6 +33,12 @@ Partial Public Module JK_Module1
 #Region "Strona WWW"
     Public JK_strona_WWW As String = "www.vendor.example"
     Public JK_strona_WWW2 As String = "www.vendor2.example"
+    Public JK_Poczta_Adres_Dla_Bledow As String = ""
+#End Region
+
+#Region "Wspolpraca"
+    Public _Wspolpraca_Z_Optima As Boolean = False
+    Public _Sprawdzac_Wersje As Boolean = True
 #End Region
 
 #Region "Logo Autora programu"

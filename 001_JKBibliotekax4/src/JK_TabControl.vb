@@ -104,6 +104,7 @@ Partial Public Class JK_TabControl
         ' below the tabs.
         Me.Controls.Add(_Panel)
         Me.Refresh()
+        Return JK_TabControl_TabPages.Count - 1
     End Function
 
     ''' <summary>

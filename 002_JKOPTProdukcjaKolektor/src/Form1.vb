@@ -39,6 +39,7 @@ Public Class Form1
         If Logowanie() = False Then
             End
         End If
+        If _Wspolpraca_Z_Optima Then JK_CDN_LogowanieAutomatyczne(DGV_Par_Dodatkowe(0)(1), Nothing)
 
     End Sub
 

@@ -15,7 +15,7 @@ Module Module_LogowanieAutomatyczne
         Dim _Sprawdzenia As Boolean = False
 
         JK_Bibliotekax_4.Module_Form_Status.Form_Status_Dodaj_Opis("Rozpoczynam logowanie do Optimy...", False)
-        JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("Rozpoczynam logowanie do Optimy...", JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Root, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Logowanie, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czarny)
+        JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("Rozpoczynam logowanie do Optimy...", JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_Top, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Klucze, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Bialy)
 
         Try
 
@@ -176,12 +176,12 @@ Module Module_LogowanieAutomatyczne
                 ' exception from that retry goes to the outer Catch.
                 If Not (IsNothing(ex.InnerException)) Then
                     JK_Bibliotekax_4.Module_Form_Status.Form_Status_Dodaj_Opis("#CBłąd logowania do Optimy - problem z modułami - logowanie wg ustawień operatora! " & vbNewLine & ex.Message & vbNewLine & ex.InnerException.Message, False)
-                    JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("#CBłąd logowania do Optimy - problem z modułami - logowanie wg ustawień operatora! " & vbNewLine & ex.Message & vbNewLine & ex.InnerException.Message, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Blad, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
-                    JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Blad, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
+                    JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("#CBłąd logowania do Optimy - problem z modułami - logowanie wg ustawień operatora! " & vbNewLine & ex.Message & vbNewLine & ex.InnerException.Message, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Uwaga, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
+                    JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Uwaga, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
                 Else
                     JK_Bibliotekax_4.Module_Form_Status.Form_Status_Dodaj_Opis("#CBłąd logowania do Optimy - problem z modułami - logowanie wg ustawień operatora! " & vbNewLine & ex.Message, False)
-                    JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("#CBłąd logowania do Optimy - problem z modułami - logowanie wg ustawień operatora! " & vbNewLine & ex.Message, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Blad, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
-                    JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Blad, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
+                    JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("#CBłąd logowania do Optimy - problem z modułami - logowanie wg ustawień operatora! " & vbNewLine & ex.Message, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Uwaga, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
+                    JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Uwaga, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
                 End If
 
                 'Logowanie wg. ustawień operatora
@@ -194,16 +194,16 @@ Module Module_LogowanieAutomatyczne
             If Not (JK_OPT_Application.HASPErrorDesc.Trim = "") Then
 
                 JK_Bibliotekax_4.Module_Form_Status.Form_Status_Dodaj_Opis("#CHASPError (sprawdź w konfiguracji aplikacji ustawienia wymaganych modułów): " & JK_OPT_Application.HASPErrorDesc.Trim, False)
-                JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("#CHASPError (sprawdź w konfiguracji aplikacji ustawienia wymaganych modułów): " & JK_OPT_Application.HASPErrorDesc.Trim, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Blad, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
-                JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Blad, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
+                JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("#CHASPError (sprawdź w konfiguracji aplikacji ustawienia wymaganych modułów): " & JK_OPT_Application.HASPErrorDesc.Trim, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Uwaga, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
+                JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Uwaga, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
 
             Else
 
                 _Sprawdzenia = True
 
                 JK_Bibliotekax_4.Module_Form_Status.Form_Status_Dodaj_Opis("Logowanie do Optimy poprawne.", False)
-                JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("Logowanie do Optimy poprawne.", JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.OK, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Zielony)
-                JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.OK, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Zielony)
+                JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("Logowanie do Optimy poprawne.", JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.OK, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Zielony)
+                JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.OK, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Zielony)
 
             End If
 
@@ -211,8 +211,8 @@ Module Module_LogowanieAutomatyczne
 
             ' Any failure outside the module login ends here, and the function returns False.
             JK_Bibliotekax_4.Module_Form_Status.Form_Status_Dodaj_Opis("#CBłąd logowania do Optimy! " & vbNewLine & ex.Message, False)
-            JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("#CBłąd logowania do Optimy! " & vbNewLine & ex.Message, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Blad, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
-            JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Gałąź, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Blad, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
+            JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Dodaj("#CBłąd logowania do Optimy! " & vbNewLine & ex.Message, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Uwaga, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
+            JK_Bibliotekax_4.Module_Form_StatusTree.Form_StatusTree_Opis_Zmien(Nothing, JK_Bibliotekax_4.JK_TreeView.JK_Treenode_poziom.Top_of_current, -1, JK_Bibliotekax_4.JK_TreeView.JK_StatusTree_Image.Uwaga, False, JK_Bibliotekax_4.JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Czerwony)
 
         End Try
 
