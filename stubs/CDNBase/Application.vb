@@ -12,7 +12,7 @@ Public Class Application
     End Class
 
     Public Function Login(ByVal _Operator As String, ByVal _Haslo As String, ByVal _Baza As String) As Object
-        If _Operator.Trim = "" Or _Baza.Trim = "" Then Throw New ArgumentException("Nie podano operatora lub bazy firmowej.")
+        If String.IsNullOrWhiteSpace(_Operator) Or String.IsNullOrWhiteSpace(_Baza) Then Throw New ArgumentException("Nie podano operatora lub bazy firmowej.")
         Return New Sesja_Logowania With {.Operator_Nazwa = _Operator, .Baza = _Baza}
     End Function
 
