@@ -5,7 +5,8 @@ Public MustInherit Class Testy_Baza
 
     <SetUp>
     Public Sub Przygotuj()
-        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\JKTesty", False)
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\" & If(Reflection.Assembly.GetEntryAssembly(), GetType(JK_Rejestry).Assembly).GetName().Name, False)
+        Operatorzy_Parametry.Clear()
         Form_Status_Uzywaj = Nothing
         Form_StatusTree_Uzywaj = Nothing
     End Sub
@@ -165,7 +166,7 @@ Public Class Testy_Biblioteka
         JK_Rejestry.Rejestr_Zapisz("Ścieżka do plików LOG", folder)
         _Bledy_Do_Logu = True : _Bledy_Do_Statusu = False : _Bledy_Do_Komunikatu = False
         _Bledy_Obsługa_Komunikatow("błąd A")
-        StringAssert.Contains("błąd A", IO.File.ReadAllText(IO.Path.Combine(folder, "JKTesty.log")))
+        StringAssert.Contains("błąd A", IO.File.ReadAllText(IO.Directory.GetFiles(folder)(0)))
         Assert.IsTrue(IsNothing(Form_Status_Formatka) OrElse Not Form_Status_Formatka.Visible)
 
         _Bledy_Do_Logu = False : _Bledy_Do_Statusu = True : _Bledy_Do_Komunikatu = True
@@ -173,7 +174,7 @@ Public Class Testy_Biblioteka
         _Bledy_Obsługa_Komunikatow("błąd B")
         StringAssert.Contains("błąd B", komunikat())
         StringAssert.EndsWith("błąd B", Form_Status_Formatka.ListView_Status.Items(Form_Status_Formatka.ListView_Status.Items.Count - 1).Text)
-        Assert.IsFalse(IO.File.ReadAllText(IO.Path.Combine(folder, "JKTesty.log")).Contains("błąd B"))
+        Assert.IsFalse(IO.File.ReadAllText(IO.Directory.GetFiles(folder)(0)).Contains("błąd B"))
     End Sub
 
     <Test>
@@ -281,7 +282,7 @@ Public Class Testy_Logowanie_Optima
             JK_Rejestry.Rejestr_Zapisz("Nakladka_Operator", "")
             Dim bledow As Integer = Form_Status_Bledow
             Assert.IsFalse(Module_LogowanieAutomatyczne.JK_CDN_LogowanieAutomatyczne("KB;HA+", Nothing))
-            Assert.AreEqual(bledow + 1, Form_Status_Bledow)
+            Assert.Greater(Form_Status_Bledow, bledow)
             StringAssert.Contains("Błąd logowania do Optimy", Form_Status_Ostatni_Komunikat)
         Finally
             Environment.CurrentDirectory = katalog

@@ -93,7 +93,7 @@ End Class
 Public Class JK_Form_Operatorzy
     Inherits Form
 
-    Public WithEvents DGV_Operatorzy As New DataGridView With {.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells}
+    Public WithEvents DGV_Operatorzy As New DataGridView
     Public WithEvents Button_Zapisz As New Button With {.Text = "Zapisz"}
 
     Sub New()
@@ -114,6 +114,7 @@ Public Class JK_Form_Operatorzy
                 DGV_Operatorzy.Rows(_Wiersz).Cells(i + 1).Value = _Operator(i)
             Next
         Next
+        DGV_Operatorzy.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
     End Sub
 
     Private Sub Button_Zapisz_Click(sender As Object, e As EventArgs) Handles Button_Zapisz.Click
