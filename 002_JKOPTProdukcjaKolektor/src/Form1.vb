@@ -66,6 +66,11 @@ Public Class Form1
 
     End Function
 
+    Private Sub Skan_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles TextBox1.PreviewKeyDown, TextBox2.PreviewKeyDown, NumericUpDown1.PreviewKeyDown
+        ' Tab reaches the KeyDown handlers below instead of moving the focus on its own.
+        If e.KeyCode = Keys.Tab Then e.IsInputKey = True
+    End Sub
+
     Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Enter) Or e.KeyCode = Keys.Tab Then
             TextBox2.SelectAll()
