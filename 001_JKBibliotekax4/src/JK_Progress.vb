@@ -1,4 +1,4 @@
-' Small borderless window with a running progress bar, shown over a form while long work runs.
+' Small window without a control box, with a running progress bar, shown over a form while long work runs.
 Public Class JK_Progress
     Inherits Form
 
