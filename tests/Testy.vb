@@ -28,6 +28,24 @@ Public MustInherit Class Testy_Baza
         Wywolaj(f, "TextBox2_KeyDown", f.TextBox2, New KeyEventArgs(Keys.Enter))
     End Sub
 
+    ''' <summary>
+    ''' Types the quantity over the selected text of the box and ends it with the key, sending the
+    ''' window messages a keyboard sends to the box's text field.
+    ''' </summary>
+    Protected Sub Wpisz_Ilosc(f As Form1, ilosc As String, klawisz As Keys)
+        Dim pole As Control = f.NumericUpDown1.Controls(1)
+        For Each znak As Char In ilosc
+            Komunikat(pole, &H102, AscW(znak))
+        Next
+        Komunikat(pole, &H100, klawisz)
+        Komunikat(pole, &H102, klawisz)
+    End Sub
+
+    Private Sub Komunikat(pole As Control, rodzaj As Integer, kod As Integer)
+        Dim m As Message = Message.Create(pole.Handle, rodzaj, New IntPtr(kod), IntPtr.Zero)
+        If pole.PreProcessControlMessage(m) <> PreProcessControlState.MessageProcessed Then Wywolaj(pole, "WndProc", m)
+    End Sub
+
 End Class
 
 <TestFixture>
@@ -67,10 +85,17 @@ Public Class Testy_Form1
         Assert.IsFalse(f.TSMI_Operatorzy.Visible)
         Skanuj(f, "P1", "S1")
         Assert.AreEqual(0, Tabela(f).Rows.Count)
-        f.NumericUpDown1.Value = 3
-        Wywolaj(f, "NumericUpDown1_KeyDown", f.NumericUpDown1, New KeyEventArgs(Keys.Enter))
-        Assert.AreEqual(3D, Tabela(f).Rows(0).Cells(2).Value)
+        Wpisz_Ilosc(f, "7", Keys.Enter)
+        Assert.AreEqual(7D, Tabela(f).Rows(0).Cells(2).Value)
+        Skanuj(f, "P2", "S2")
+        Wpisz_Ilosc(f, "8", Keys.Enter)
+        Assert.AreEqual(8D, Tabela(f).Rows(1).Cells(2).Value)
+        Skanuj(f, "P3", "S3")
+        Wpisz_Ilosc(f, "5", Keys.Tab)
+        Assert.AreEqual(3, Tabela(f).Rows.Count, "Tab dodaje wiersz jak Enter")
+        Assert.AreEqual(5D, Tabela(f).Rows(2).Cells(2).Value)
         Assert.AreEqual(1D, f.NumericUpDown1.Value)
+        Assert.AreEqual("1", f.NumericUpDown1.Text)
     End Sub
 
     <Test>

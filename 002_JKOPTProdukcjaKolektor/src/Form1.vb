@@ -5,6 +5,8 @@ Public Class Form1
     Sub New()
         ' This call is required by the designer.
         InitializeComponent()
+        ' Keys typed in the quantity box reach its text field, Controls(1), not the box itself.
+        AddHandler NumericUpDown1.Controls(1).PreviewKeyDown, AddressOf Skan_PreviewKeyDown
         DGV_Par_Dodatkowe = New ArrayList
         DGV_Par_Dodatkowe.Add(New String() {"Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", "KB;HA+"})
         Operatorzy_Parametry.Add("Czy operator jest administratorem <Tak / Nie>")
@@ -66,7 +68,7 @@ Public Class Form1
 
     End Function
 
-    Private Sub Skan_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles TextBox1.PreviewKeyDown, TextBox2.PreviewKeyDown, NumericUpDown1.PreviewKeyDown
+    Private Sub Skan_PreviewKeyDown(sender As Object, e As PreviewKeyDownEventArgs) Handles TextBox1.PreviewKeyDown, TextBox2.PreviewKeyDown
         ' Tab reaches the KeyDown handlers below instead of moving the focus on its own.
         If e.KeyCode = Keys.Tab Then e.IsInputKey = True
     End Sub
@@ -166,6 +168,8 @@ Public Class Form1
 
     Private Sub NumericUpDown1_KeyDown(sender As Object, e As KeyEventArgs) Handles NumericUpDown1.KeyDown
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Enter) Or e.KeyCode = Keys.Tab Then
+            ' The typed text is taken into Value here, as Mono's box may not have parsed it yet.
+            NumericUpDown1.Value = Math.Min(Math.Max(CDec(Val(NumericUpDown1.Text)), NumericUpDown1.Minimum), NumericUpDown1.Maximum)
             Dodaj_Do_Dokumentu()
             TextBox2.Text = ""
             TextBox1.Text = ""
