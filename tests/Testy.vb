@@ -218,9 +218,11 @@ Public Class Testy_Biblioteka
         Form_StatusTree_Opis_Dodaj("start", JK_TreeView.JK_Treenode_poziom.Top_of_Top)
         Dim bledow As Integer = Form_StatusTree_Bledow
         Form_StatusTree_Opis_Dodaj("#Cawaria", JK_TreeView.JK_Treenode_poziom.Top_of_current)
+        Form_StatusTree_Opis_Dodaj("#CP'1 ""S""", JK_TreeView.JK_Treenode_poziom.Top_of_current)
         Form_StatusTree_Opis_Dodaj("#Puwaga", JK_TreeView.JK_Treenode_poziom.Top_of_current)
         Dim drzewo As JK_Form_StatusTree = Form_StatusTree_Formatka
-        Assert.AreEqual(bledow + 1, Form_StatusTree_Bledow)
+        Assert.AreEqual(bledow + 2, Form_StatusTree_Bledow)
+        Assert.IsNotNull(Wezly(drzewo.TreeView_Status).Find(Function(n) n.Text = "P'1 ""S"""))
         StringAssert.Contains("(" & Form_StatusTree_Bledow & ")", drzewo.RB_Bledy.Text)
         Form_StatusTree_Opis_Zmien(Nothing, JK_TreeView.JK_Treenode_poziom.Current_Node, -1, JK_TreeView.JK_StatusTree_Image.OK, False, JK_TreeView.Form_StatusTree_Dodaj_Opis_Kolory.Zielony)
         Dim uwaga As TreeNode = Wezly(drzewo.TreeView_Status).Find(Function(n) n.Text = "uwaga")
@@ -230,6 +232,7 @@ Public Class Testy_Biblioteka
         drzewo.RB_Bledy.Checked = True
         Dim teksty = Wezly(drzewo.TreeView_Status).ConvertAll(Function(n) n.Text)
         Assert.Contains("awaria", teksty)
+        Assert.Contains("P'1 ""S""", teksty)
         Assert.IsFalse(teksty.Contains("uwaga") Or teksty.Contains("start"))
         drzewo.RB_Ostrzezenia.Checked = True
         Assert.AreEqual({"uwaga"}, Wezly(drzewo.TreeView_Status).ConvertAll(Function(n) n.Text).FindAll(Function(t) t = "uwaga" Or t = "awaria"))
@@ -261,9 +264,13 @@ Public Class Testy_Biblioteka
         Assert.AreEqual("B", zakladki.JK_TabControl_TabPages(b).RadioButton.Text)
         zakladki.JK_TabControl_Page_Select(b)
         Assert.IsTrue(zakladki.JK_TabControl_TabPages(b).RadioButton.Checked)
+        Assert.IsTrue(zakladki.JK_TabControl_TabPages(b).Panel.Visible)
+        Assert.IsFalse(zakladki.JK_TabControl_TabPages(0).Panel.Visible)
         zakladki.JK_TabControl_Page_Visibled(b, False)
         Assert.IsFalse(zakladki.JK_TabControl_TabPages(b).RadioButton.Visible)
         Assert.IsFalse(zakladki.JK_TabControl_TabPages(b).RadioButton.Checked)
+        Assert.IsFalse(zakladki.JK_TabControl_TabPages(b).Panel.Visible)
+        Assert.IsTrue(zakladki.JK_TabControl_TabPages(0).Panel.Visible)
     End Sub
 
     <Test>

@@ -11,6 +11,7 @@ Public Class Form_test
             fntSize += RozmiarMinimalny
             Dim _Test_Font As Font = New Font(Button1.Font.Name, fntSize)
             Dim _WyniklORazm As Size = TextRenderer.MeasureText(Button1.Text, _Test_Font)
+            _Test_Font.Dispose()
             ' A zero button width or height ends the loop at size 1 instead of letting it run
             ' without end.
             If _WyniklORazm.Height > Button1.Height _

@@ -302,13 +302,13 @@ Public Class JK_Form_StatusTree
         '------------------------------------------------------------------------------------------------------------------------
 
         If _Czy_Jest_SQL Then
-            ' Single and double quotes in the text are doubled, so "It's" is sent as 'It''s' and
-            ' stays one SQL string; the server's getdate() sets the time, and the value returned
-            ' by Tabela_Insert becomes the current ID.
+            ' Single quotes in the text are doubled, so "It's" is sent as 'It''s' and stays one
+            ' SQL string; the server's getdate() sets the time, and the value returned by
+            ' Tabela_Insert becomes the current ID.
             JK_StatusTree_Current_ID =
                 Tabela_Insert("JK_StatusTree",
                           "StatusTree_Aplikacja, StatusTree_Stanowisko, StatusTree_ParentID, StatusTree_Godzina, StatusTree_Komunikat, StatusTree_Status, StatusTree_Ikona",
-                          "'" & My.Application.Info.AssemblyName.Trim & "','" & My.Computer.Name.Trim & "'," & _ParentID & ", getdate() ,'" & Tekst.Replace("'", "''").Replace("""", """""") & "'," & pom_StatusTree_id & ",'" & _Ikona.ToString & "'",
+                          "'" & My.Application.Info.AssemblyName.Trim & "','" & My.Computer.Name.Trim & "'," & _ParentID & ", getdate() ,'" & Tekst.Replace("'", "''") & "'," & pom_StatusTree_id & ",'" & _Ikona.ToString & "'",
                           "StatusTree_ID", "StatusTree_ID", False, 0)
             oo()
         Else
@@ -321,7 +321,7 @@ Public Class JK_Form_StatusTree
             pom_row("StatusTree_Stanowisko") = My.Computer.Name.Trim
             pom_row("StatusTree_ParentID") = _ParentID
             pom_row("StatusTree_Godzina") = Now()
-            pom_row("StatusTree_Komunikat") = Tekst.Replace("'", "''").Replace("""", """""")
+            pom_row("StatusTree_Komunikat") = Tekst
             pom_row("StatusTree_Status") = pom_StatusTree_id
             pom_row("StatusTree_Ikona") = _Ikona.ToString
 
@@ -404,7 +404,7 @@ Public Class JK_Form_StatusTree
             ' The node is added only when the active filter admits it: with "errors" checked, a
             ' warning (status 2) is stored and counted but gets no node.
             If (RB_Ostrzezenia.Checked And pom_StatusTree_id = 2) Or (RB_Bledy.Checked And pom_StatusTree_id = 1) Or RB_Wszystko.Checked Then
-                pom_treenode = JK_TreeView_Dodaj(False, TreeView_Status, _ParentID, JK_StatusTree_Current_ID, Tekst.Replace("'", "''").Replace("""", """"""), _kolor, _Ikona)
+                pom_treenode = JK_TreeView_Dodaj(False, TreeView_Status, _ParentID, JK_StatusTree_Current_ID, Tekst, _kolor, _Ikona)
                 ' Selecting the new node scrolls it into view, and AfterSelect then copies its
                 ' Name into JK_StatusTree_Current_ID.
                 TreeView_Status.SelectedNode = pom_treenode

@@ -8,6 +8,8 @@ Partial Public Class JK_TabControl
     Dim JK_TabControl_Border_Width As Integer = 1
     Public JK_TabControl_Border_Color As Color = Nothing
     Public JK_TabControl_Page_Border_Color As Color = Color.Blue
+    Dim JK_TabControl_Obraz_Wybrany As Image = My.Resources.Pomaranczowy
+    Dim JK_TabControl_Obraz As Image = My.Resources.Grad_niebieski_Jasny2
     ''' <summary>
     ''' Indexed by page number. Because the designer pair is added in Load, pages added before Load
     ''' fires would take the lower indexes instead.
@@ -44,6 +46,7 @@ Partial Public Class JK_TabControl
                     If _TabControl.RadioButton.Visible And _TabControl.RadioButton.Checked = False Then
                         _TabControl.RadioButton.Checked = True
                         JK_TabControl_TabPages.Item(_TabIndex).RadioButton.Visible = False
+                        RadioButton_Click(Nothing, EventArgs.Empty)
                         Exit For
                     End If
                 Next
@@ -60,6 +63,7 @@ Partial Public Class JK_TabControl
     ''' </summary>
     Public Sub JK_TabControl_Page_Select(ByVal _TabIndex As Integer)
         JK_TabControl_TabPages.Item(_TabIndex).RadioButton.Checked = True
+        RadioButton_Click(Nothing, EventArgs.Empty)
 
     End Sub
     Public Function JK_TabControl_Page_Add(ByVal _Tekst As String) As Integer
@@ -131,7 +135,7 @@ Partial Public Class JK_TabControl
     Private Sub RadioButton_Click(sender As Object, e As EventArgs) Handles RadioButton.Click
         For Each _TabControl As _TabControl In JK_TabControl_TabPages
             If _TabControl.RadioButton.Checked Then
-                _TabControl.RadioButton.BackgroundImage = My.Resources.Pomaranczowy
+                _TabControl.RadioButton.BackgroundImage = JK_TabControl_Obraz_Wybrany
                 _TabControl.Panel.Visible = True
                 ' Places the panel under the strip, overlapping it by twice the border width. With
                 ' the strip at top 6, height 25 and a border width of 1, the panel starts at 29.
@@ -141,7 +145,7 @@ Partial Public Class JK_TabControl
                 _TabControl.Panel.Width = FlowLayoutPanel.Width
                 _TabControl.Panel.Height = Me.Height - FlowLayoutPanel.Top - FlowLayoutPanel.Height - 6
             Else
-                _TabControl.RadioButton.BackgroundImage = My.Resources.Grad_niebieski_Jasny2
+                _TabControl.RadioButton.BackgroundImage = JK_TabControl_Obraz
 
                 _TabControl.Panel.Visible = False
 

@@ -5,6 +5,7 @@ Public Module JK_Wczytaj_Pliki
     Public Function Wczytaj_plik_CSV(ByVal _Form As Form_Pusta, ByVal _Path As String, ByVal _FileName As String, ByVal _Warunek_SQL As String, ByVal _UTF8 As Boolean) As DataTable
         Dim Progress As New JK_Progress()
         JK_Progres_Pokaz_Center_Form(_Form, Progress)
+        Dim conn As OleDb.OleDbConnection = Nothing
         Try
 
 
@@ -18,7 +19,7 @@ Public Module JK_Wczytaj_Pliki
             ' A blank or whitespace-only condition adds no WHERE clause; otherwise the condition
             ' is appended as written. In demo mode TOP 10 caps the rows.
             Dim query As String = "SELECT " & IIf(_Czy_Wersja_Demo, " TOP  10 ", "") & " * FROM [" & _FileName & "] " & IIf(_Warunek_SQL.Trim <> "", " where " + _Warunek_SQL, "")
-            Dim conn As OleDb.OleDbConnection = New OleDb.OleDbConnection(consString)
+            conn = New OleDb.OleDbConnection(consString)
             conn.Open()
             Dim adapater As OleDb.OleDbCommand = New OleDb.OleDbCommand(query, conn)
             Dim da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(adapater)
@@ -41,6 +42,8 @@ Public Module JK_Wczytaj_Pliki
             ' Any failure, including a Nothing condition failing at Trim, ends in an error message
             ' and an empty table rather than Nothing.
             If Not IsNothing(Progress) Then JK_Progres_Ukryj(Progress)
+            ' Disposing the connection also closes it, so a failed fill releases the file.
+            If Not IsNothing(conn) Then conn.Dispose()
 
             JK_Komunikat(_Tlo.Czerwone,
                           _Ikona.ICO_Uwaga, "Błąd", ex.Message, "", _Button_Ikona.ICO_OK, "", _Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1)
