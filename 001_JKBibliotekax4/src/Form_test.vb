@@ -10,12 +10,12 @@ Public Class Form_test
         While bFitsInside = False
             fntSize += RozmiarMinimalny
             Dim _Test_Font As Font = New Font(Button1.Font.Name, fntSize)
-            Dim _WyniklORazm As Size = TextRenderer.MeasureText(Button1.Text, _Test_Font)
+            Dim _Wynik_Rozmiar As Size = TextRenderer.MeasureText(Button1.Text, _Test_Font)
             _Test_Font.Dispose()
             ' A zero button width or height ends the loop at size 1 instead of letting it run
             ' without end.
-            If _WyniklORazm.Height > Button1.Height _
-            Or _WyniklORazm.Width > Button1.Width _
+            If _Wynik_Rozmiar.Height > Button1.Height _
+            Or _Wynik_Rozmiar.Width > Button1.Width _
             Or Button1.Height = 0 _
             Or Button1.Width = 0 Then
                 bFitsInside = True

@@ -21,11 +21,11 @@ Public Class JK_Form_StatusTree
     Dim pom_StatusTree_tab_NO_SQL As New DataTable
     Dim Sekund As Integer = 0
     ''' <summary>
-    ''' Holds the status code (0 to 6) chosen for the entry being added, not a row ID; the first
+    ''' Holds the status code (0 to 6) chosen for the entry being added; the first
     ''' half of Form_StatusTree_Dodaj_Opis_wew sets it and the later halves read it for the row, the
     ''' colour and the filter check.
     ''' </summary>
-    Dim pom_StatusTree_id As Integer = 0
+    Dim pom_StatusTree_Status As Integer = 0
     ''' <summary>
     ''' Filter last built by WczytajTree; the mouse wheel handler reuses it, so it stays empty until
     ''' WczytajTree has run once.
@@ -64,7 +64,7 @@ Public Class JK_Form_StatusTree
         '       Czy jest SQL
 
         If _Czy_Jest_SQL Then
-            Tabeal_Satus_Tree()
+            Tabela_Status_Tree()
             ' Rows of earlier runs for the same application and workstation are deleted first, so
             ' the list starts fresh while rows of other programs or computers stay in the table.
             Tabela_WykonajPolecenie("DELETE FROM JK_StatusTree where StatusTree_Aplikacja ='" & My.Application.Info.AssemblyName.Trim & "' and StatusTree_Stanowisko ='" & My.Computer.Name.Trim & "'", False, 0)
@@ -232,35 +232,35 @@ Public Class JK_Form_StatusTree
         If Mid(Tekst, 1, 1) = "#" Then
             Select Case Mid(Tekst, 1, 2)
                 Case "#Z"
-                    pom_StatusTree_id = 3
+                    pom_StatusTree_Status = 3
                     Tekst = Mid(Tekst, 3)
                     ' Only errors (1) and warnings (2) set Form_StatusTree_Ostatni_Komunikat;
                     ' every other status clears it.
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case "#N"
-                    pom_StatusTree_id = 4
+                    pom_StatusTree_Status = 4
                     Tekst = Mid(Tekst, 3)
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case "#R"
-                    pom_StatusTree_id = 5
+                    pom_StatusTree_Status = 5
                     Tekst = Mid(Tekst, 3)
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case "#S"
-                    pom_StatusTree_id = 6
+                    pom_StatusTree_Status = 6
                     Tekst = Mid(Tekst, 3)
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case "#C"
-                    pom_StatusTree_id = 1
+                    pom_StatusTree_Status = 1
                     Tekst = Mid(Tekst, 3)
                     Form_StatusTree_Bledow = Form_StatusTree_Bledow + 1
                     Form_StatusTree_Ostatni_Komunikat = Tekst
                 Case "#P"
-                    pom_StatusTree_id = 2
+                    pom_StatusTree_Status = 2
                     Tekst = Mid(Tekst, 3)
                     Form_StatusTree_Ostrzezen = Form_StatusTree_Ostrzezen + 1
                     Form_StatusTree_Ostatni_Komunikat = Tekst
                 Case Else
-                    pom_StatusTree_id = 0
+                    pom_StatusTree_Status = 0
                     Form_StatusTree_Ostatni_Komunikat = ""
             End Select
 
@@ -269,30 +269,30 @@ Public Class JK_Form_StatusTree
             ' Czerwony 1 (error), Pomaranczowy 2 (warning), and Bialy or any other value 0.
             Select Case _kolor
                 Case Form_StatusTree_Dodaj_Opis_Kolory.Zielony
-                    pom_StatusTree_id = 3
+                    pom_StatusTree_Status = 3
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case Form_StatusTree_Dodaj_Opis_Kolory.Niebieski
-                    pom_StatusTree_id = 4
+                    pom_StatusTree_Status = 4
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case Form_StatusTree_Dodaj_Opis_Kolory.Rozowy
-                    pom_StatusTree_id = 5
+                    pom_StatusTree_Status = 5
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case Form_StatusTree_Dodaj_Opis_Kolory.Szary
-                    pom_StatusTree_id = 6
+                    pom_StatusTree_Status = 6
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case Form_StatusTree_Dodaj_Opis_Kolory.Czerwony
-                    pom_StatusTree_id = 1
+                    pom_StatusTree_Status = 1
                     Form_StatusTree_Bledow = Form_StatusTree_Bledow + 1
                     Form_StatusTree_Ostatni_Komunikat = Tekst
                 Case Form_StatusTree_Dodaj_Opis_Kolory.Pomaranczowy
-                    pom_StatusTree_id = 2
+                    pom_StatusTree_Status = 2
                     Form_StatusTree_Ostrzezen = Form_StatusTree_Ostrzezen + 1
                     Form_StatusTree_Ostatni_Komunikat = Tekst
                 Case Form_StatusTree_Dodaj_Opis_Kolory.Bialy
-                    pom_StatusTree_id = 0
+                    pom_StatusTree_Status = 0
                     Form_StatusTree_Ostatni_Komunikat = ""
                 Case Else
-                    pom_StatusTree_id = 0
+                    pom_StatusTree_Status = 0
                     Form_StatusTree_Ostatni_Komunikat = ""
             End Select
         End If
@@ -308,7 +308,7 @@ Public Class JK_Form_StatusTree
             JK_StatusTree_Current_ID =
                 Tabela_Insert("JK_StatusTree",
                           "StatusTree_Aplikacja, StatusTree_Stanowisko, StatusTree_ParentID, StatusTree_Godzina, StatusTree_Komunikat, StatusTree_Status, StatusTree_Ikona",
-                          "'" & My.Application.Info.AssemblyName.Trim & "','" & My.Computer.Name.Trim & "'," & _ParentID & ", getdate() ,'" & Tekst.Replace("'", "''") & "'," & pom_StatusTree_id & ",'" & _Ikona.ToString & "'",
+                          "'" & My.Application.Info.AssemblyName.Trim & "','" & My.Computer.Name.Trim & "'," & _ParentID & ", getdate() ,'" & Tekst.Replace("'", "''") & "'," & pom_StatusTree_Status & ",'" & _Ikona.ToString & "'",
                           "StatusTree_ID", "StatusTree_ID", False, 0)
             oo()
         Else
@@ -322,7 +322,7 @@ Public Class JK_Form_StatusTree
             pom_row("StatusTree_ParentID") = _ParentID
             pom_row("StatusTree_Godzina") = Now()
             pom_row("StatusTree_Komunikat") = Tekst
-            pom_row("StatusTree_Status") = pom_StatusTree_id
+            pom_row("StatusTree_Status") = pom_StatusTree_Status
             pom_row("StatusTree_Ikona") = _Ikona.ToString
 
             pom_StatusTree_tab_NO_SQL.Rows.Add(pom_row)
@@ -384,7 +384,7 @@ Public Class JK_Form_StatusTree
             ' The colour is mapped back from the status, so a prefixed message such as "#PLow
             ' disk" sent with the default Bialy still gets the Pomaranczowy colour its prefix
             ' chose.
-            Select Case pom_StatusTree_id
+            Select Case pom_StatusTree_Status
                 Case 3
                     _kolor = Form_StatusTree_Dodaj_Opis_Kolory.Zielony
                 Case 4
@@ -403,7 +403,7 @@ Public Class JK_Form_StatusTree
 
             ' The node is added only when the active filter admits it: with "errors" checked, a
             ' warning (status 2) is stored and counted but gets no node.
-            If (RB_Ostrzezenia.Checked And pom_StatusTree_id = 2) Or (RB_Bledy.Checked And pom_StatusTree_id = 1) Or RB_Wszystko.Checked Then
+            If (RB_Ostrzezenia.Checked And pom_StatusTree_Status = 2) Or (RB_Bledy.Checked And pom_StatusTree_Status = 1) Or RB_Wszystko.Checked Then
                 pom_treenode = JK_TreeView_Dodaj(False, TreeView_Status, _ParentID, JK_StatusTree_Current_ID, Tekst, _kolor, _Ikona)
                 ' Selecting the new node scrolls it into view, and AfterSelect then copies its
                 ' Name into JK_StatusTree_Current_ID.

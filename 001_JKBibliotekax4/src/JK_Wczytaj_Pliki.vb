@@ -21,13 +21,13 @@ Public Module JK_Wczytaj_Pliki
             Dim query As String = "SELECT " & IIf(_Czy_Wersja_Demo, " TOP  10 ", "") & " * FROM [" & _FileName & "] " & IIf(_Warunek_SQL.Trim <> "", " where " + _Warunek_SQL, "")
             conn = New OleDb.OleDbConnection(consString)
             conn.Open()
-            Dim adapater As OleDb.OleDbCommand = New OleDb.OleDbCommand(query, conn)
-            Dim da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(adapater)
+            Dim command As OleDb.OleDbCommand = New OleDb.OleDbCommand(query, conn)
+            Dim da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(command)
 
             da.Fill(DTable)
 
             da.Dispose()
-            adapater.Dispose()
+            command.Dispose()
             conn.Close()
             conn.Dispose()
 

@@ -112,7 +112,7 @@ Public Module Module_JK_SQL
     ''' <summary>
     ''' Creates the status-tree table when the database has none.
     ''' </summary>
-    Public Sub Tabeal_Satus_Tree()
+    Public Sub Tabela_Status_Tree()
         Tabela_WykonajPolecenie("IF OBJECT_ID('JK_StatusTree') IS NULL CREATE TABLE JK_StatusTree (StatusTree_ID int IDENTITY(1,1) PRIMARY KEY, " &
                                 "StatusTree_Aplikacja nvarchar(100), StatusTree_Stanowisko nvarchar(100), StatusTree_ParentID int, StatusTree_Godzina datetime, " &
                                 "StatusTree_Komunikat nvarchar(max), StatusTree_Status int, StatusTree_Ikona nvarchar(50))", True, 0)
