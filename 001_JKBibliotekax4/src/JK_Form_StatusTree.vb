@@ -317,7 +317,6 @@ Public Class JK_Form_StatusTree
             pom_row = pom_StatusTree_tab_NO_SQL.NewRow()
             pom_row("StatusTree_ID") = pom_StatusTree_tab_NO_SQL.Rows.Count + 1
             pom_row("StatusTree_Aplikacja") = My.Application.Info.AssemblyName.Trim
-            pom_row("StatusTree_Aplikacja") = My.Application.Info.AssemblyName.Trim
             pom_row("StatusTree_Stanowisko") = My.Computer.Name.Trim
             pom_row("StatusTree_ParentID") = _ParentID
             pom_row("StatusTree_Godzina") = Now()
@@ -528,7 +527,7 @@ Public Class JK_Form_StatusTree
             End If
 
 
-            Call JK_Komunikat(_Tlo.Szare, _Ikona.ICO_Informacja, "Pozycja statusu" & IIf(pom = "", "", pom), Komunikat_Podziel(e.Node.Text, "|"), "", _Button_Ikona.ICO_OK, "", _Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1)
+            Call JK_Komunikat(_Tlo.Szare, _Ikona.ICO_Informacja, "Pozycja statusu" & pom, Komunikat_Podziel(e.Node.Text, "|"), "", _Button_Ikona.ICO_OK, "", _Button_Ikona.ICO_Brak, True, -1, DialogResult.OK, -1)
         End If
     End Sub
 

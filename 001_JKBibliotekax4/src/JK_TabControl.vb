@@ -126,7 +126,7 @@ Partial Public Class JK_TabControl
     Private Sub Panel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel.Paint
         ' The border follows the clip rectangle of the current paint pass, so it outlines the area
         ' being repainted rather than always the whole panel.
-        If Not IsNothing(JK_TabControl_Page_Border_Color) Then ControlPaint.DrawBorder(e.Graphics, New Rectangle(e.ClipRectangle.Left, e.ClipRectangle.Top, e.ClipRectangle.Width, e.ClipRectangle.Height), JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid)
+        If Not IsNothing(JK_TabControl_Page_Border_Color) Then ControlPaint.DrawBorder(e.Graphics, e.ClipRectangle, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid)
     End Sub
     ''' <summary>
     ''' Relies on the button's own click having already checked it before this event runs, so the
@@ -153,7 +153,7 @@ Partial Public Class JK_TabControl
         Next
     End Sub
     Private Sub RadioButton_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles RadioButton.Paint
-        If Not IsNothing(JK_TabControl_Page_Border_Color) Then ControlPaint.DrawBorder(e.Graphics, New Rectangle(e.ClipRectangle.Left, e.ClipRectangle.Top, e.ClipRectangle.Width, e.ClipRectangle.Height), JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid)
+        If Not IsNothing(JK_TabControl_Page_Border_Color) Then ControlPaint.DrawBorder(e.Graphics, e.ClipRectangle, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid, JK_TabControl_Page_Border_Color, JK_TabControl_Border_Width, Windows.Forms.ButtonBorderStyle.Solid)
     End Sub
 
 End Class

@@ -20,7 +20,7 @@ Public Module Module_Form_Status
     Private Sub Form_Status_Uzywaj_Sprawdz()
         ' Only a stored value that trims to exactly "1" enables the window, and "1" is also the
         ' default passed in.
-        Form_Status_Uzywaj = JK_Rejestry.Rejestr_Odczytaj_DopiszJakNieMa("Form_Status_Uzywaj", "1").ToString.Trim = "1"
+        Form_Status_Uzywaj = JK_Rejestry.Rejestr_Odczytaj_DopiszJakNieMa("Form_Status_Uzywaj", "1").Trim = "1"
 
 
     End Sub

@@ -28,7 +28,7 @@ Public Module Module_Form_StatusTree
     ''' default, so any other value leaves it off.
     ''' </summary>
     Private Sub Form_StatusTree_Uzywaj_Sprawdz()
-        Form_StatusTree_Uzywaj = JK_Rejestry.Rejestr_Odczytaj_DopiszJakNieMa("Form_StatusTree_Uzywaj", "0").ToString.Trim = "1"
+        Form_StatusTree_Uzywaj = JK_Rejestry.Rejestr_Odczytaj_DopiszJakNieMa("Form_StatusTree_Uzywaj", "0").Trim = "1"
     End Sub
 
 

@@ -59,7 +59,7 @@ Public Class Form1
                 Panel_Ilosc.Visible = Logowanie_ParamT_3.Trim.ToUpper = "TAK"
                 Return True
             Else
-                JK_Komunikat(0, 0, "", "|Operator zablokowany!", "", 0, "", 5, True, -1, Windows.Forms.DialogResult.OK, -1)
+                JK_Komunikat(_Tlo.Czerwone, _Ikona.ICO_Uwaga, "", "|Operator zablokowany!", "", _Button_Ikona.ICO_OK, "", _Button_Ikona.ICO_Brak, True, -1, Windows.Forms.DialogResult.OK, -1)
                 Return False
             End If
         Else
@@ -74,14 +74,14 @@ Public Class Form1
     End Sub
 
     Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
-        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Enter) Or e.KeyCode = Keys.Tab Then
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             TextBox2.SelectAll()
             TextBox2.Focus()
         End If
     End Sub
 
     Private Sub TextBox2_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox2.KeyDown
-        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Enter) Or e.KeyCode = Keys.Tab Then
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             If Panel_Ilosc.Visible Then
                 NumericUpDown1.Select(0, NumericUpDown1.Value.ToString.Length)
                 NumericUpDown1.Focus()
@@ -167,7 +167,7 @@ Public Class Form1
     End Sub
 
     Private Sub NumericUpDown1_KeyDown(sender As Object, e As KeyEventArgs) Handles NumericUpDown1.KeyDown
-        If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Enter) Or e.KeyCode = Keys.Tab Then
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then
             ' The typed text is taken into Value here, as Mono's box may not have parsed it yet.
             NumericUpDown1.Value = Math.Min(Math.Max(CDec(Val(NumericUpDown1.Text)), NumericUpDown1.Minimum), NumericUpDown1.Maximum)
             Dodaj_Do_Dokumentu()

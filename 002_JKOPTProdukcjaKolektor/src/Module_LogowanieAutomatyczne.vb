@@ -19,8 +19,8 @@ Module Module_LogowanieAutomatyczne
 
         Try
 
-            Dim _Login As String = System.Convert.ToString(JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Nakladka_Operator", False))                                                                      'Login do Optimy
-            Dim _Haslo As String = JK_Bibliotekax_4.Module_JK_Funkcje.JK_Kr(System.Convert.ToString(JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Nakladka_Haslo", False)), False, "")       'Hasło do Optimy
+            Dim _Login As String = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Nakladka_Operator", False)                                                                      'Login do Optimy
+            Dim _Haslo As String = JK_Bibliotekax_4.Module_JK_Funkcje.JK_Kr(JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Nakladka_Haslo", False), False, "")       'Hasło do Optimy
             Dim _Baza As String = ""                                                                        'Baza firmowa Optimy do zalogowania
 
             ' Picking a database from the combo box needs licence version number above 1.
@@ -66,7 +66,7 @@ Module Module_LogowanieAutomatyczne
             ' trimming.
             If JK_Bibliotekax_4.JK_Rejestry.Rejestr_Czy_jest("Serwer_HASP", False) Then
 
-                _HASPServerCommandLine = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Serwer_HASP", False).ToString.Trim
+                _HASPServerCommandLine = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Serwer_HASP", False).Trim
 
                 If Not _HASPServerCommandLine = "" Then
 
@@ -103,11 +103,11 @@ Module Module_LogowanieAutomatyczne
             Try
 
                 ' A blank module list means login without module flags.
-                If Not JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", False).ToString.Trim = "" Then
+                If Not JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", False).Trim = "" Then
 
                     ' Codes are upper-cased but not trimmed, so " KH" matches no Case. Unknown
                     ' codes are ignored, and repeated codes set the same flag again.
-                    Dim TablicaString() As String = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", False).ToString.Trim.ToUpper.Split(";")
+                    Dim TablicaString() As String = JK_Bibliotekax_4.JK_Rejestry.Rejestr_Odczytaj("Wymagane moduły Optimy <KB;KB+;HA;HA+;KP;KH;KH+>", False).Trim.ToUpper.Split(";")
 
                     Dim _czy_KP As Boolean = False
                     Dim _czy_KH As Boolean = False
